@@ -35,42 +35,42 @@ Public Class frmDataCreator
     ''' </summary>
     Private Sub optType_1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles optType_1.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub optType_2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles optType_2.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
     End Sub
     Private Sub optType_3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles optType_3.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
     End Sub
     Private Sub txtRec_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRec.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub chkHed_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkHed.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
 
     End Sub
 
     Private Sub chkKai_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkKai.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
     End Sub
 
     Private Sub chkCre_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkCre.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{TAB}")
+            SendKeys.Send("{TAB}")
         End If
 
     End Sub

@@ -98,6 +98,7 @@ Module modDataCreator
 
     Public Function PrcExit() As Boolean
 
+        frmDataCreator.Dispose()
         g_clsCmnFile = Nothing
         g_clsGetCopy = Nothing
     End Function
@@ -176,7 +177,7 @@ Module modDataCreator
                     '項目リスト作成
                     If bChkCre And h_lOtpDat = 3 Then
                         h_sTmpDat = ""
-                        h_sTmpDat = h_sTmpDat & "CREATE TABLE T_" & Left(sCurFile, Len(sCurFile) - 4) & " (" & vbCrLf
+                        h_sTmpDat = h_sTmpDat & "CREATE TABLE T_" & g_clsCmnFile.CnvFNFileName(sCurFile, True) & " (" & vbCrLf
                         For h_lFldCnt = 1 To h_lFldMax
                             Select Case g_clsGetCopy.typFld(h_lFldCnt).FldType
                                 Case "X"
@@ -243,7 +244,7 @@ Module modDataCreator
                                 ' added after the last one, so each record becomes one full
                                 ' statement.
                                 If h_lFldCnt = 1 Then
-                                    h_sTmpDat = h_sTmpDat & "INSERT INTO T_" & Left(sCurFile, Len(sCurFile) - 4) & " ("
+                                    h_sTmpDat = h_sTmpDat & "INSERT INTO T_" & g_clsCmnFile.CnvFNFileName(sCurFile, True) & " ("
                                     For h_lColCnt = 1 To h_lFldMax
                                         h_sTmpDat = h_sTmpDat & g_clsGetCopy.typFld(h_lColCnt).FldName & IIf(h_lColCnt = h_lFldMax, "", ",")
                                     Next
