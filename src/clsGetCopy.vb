@@ -62,10 +62,11 @@ Namespace clsGetCopy
                     'PIC 句を持つ記述項のみ項目とする（集団項目、88 レベルは除く）
                     Dim lPic As Integer = sWords.FindIndex(Function(sKey) UCase(sKey) = "PIC" Or UCase(sKey) = "PICTURE")
                     If lPic > 0 And lPic < sWords.Count - 1 Then
+                        Dim sPic As String = UCase(sWords(lPic + 1))
                         ReDim Preserve typFld(UBound(typFld) + 1)
                         typFld(UBound(typFld)).FldName = sWords(1)
-                        typFld(UBound(typFld)).FldType = UCase(Left(sWords(lPic + 1), 1))
-                        typFld(UBound(typFld)).FldByte = GetPicByte(UCase(sWords(lPic + 1)))
+                        typFld(UBound(typFld)).FldType = Left(sPic, 1)
+                        typFld(UBound(typFld)).FldByte = GetPicByte(sPic)
                     End If
                     sWords.Clear()
                 End If
