@@ -86,8 +86,9 @@ Namespace clsGetCopy
                 Dim sChr As String = Mid(sPic, lPos, 1)
                 Dim lCnt As Integer = 1
                 If Mid(sPic, lPos + 1, 1) = "(" Then
-                    lCnt = CInt(Mid(sPic, lPos + 2, InStr(lPos, sPic, ")") - lPos - 2))
-                    lPos = InStr(lPos, sPic, ")")
+                    Dim lEnd As Integer = InStr(lPos, sPic, ")")
+                    lCnt = CInt(Mid(sPic, lPos + 2, lEnd - lPos - 2))
+                    lPos = lEnd
                 End If
                 If sChr <> "S" And sChr <> "V" Then lByte = lByte + lCnt * IIf(sChr = "N", 2, 1)
                 lPos = lPos + 1
