@@ -16,9 +16,14 @@ Public Class frmDataCreator
             MsgBox("ﾚｺｰﾄﾞ数が不正です", MsgBoxStyle.Exclamation, "ERR")
             Exit Sub
         End If
-        ' CInt rounds fractions to even, so "2.5" becomes 2, and it throws OverflowException
-        ' outside the Integer range.
-        g_lRecMax = CInt(sRecMax)
+        ' CInt rounds fractions to even, so "2.5" becomes 2. A count outside the Integer range
+        ' gets the same message as a non-numeric one.
+        Try
+            g_lRecMax = CInt(sRecMax)
+        Catch ex As OverflowException
+            MsgBox("ﾚｺｰﾄﾞ数が不正です", MsgBoxStyle.Exclamation, "ERR")
+            Exit Sub
+        End Try
         Call CSV_OutPut()
     End Sub
 

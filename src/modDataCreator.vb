@@ -112,7 +112,7 @@ Module modDataCreator
 
         Dim h_lFileCnt As Long
         Dim h_lFldCnt As Long       '項目位置の指定 
-        Dim h_lFldNo As Integer
+        Dim h_lFldNo As Integer = 1
         Dim h_lColCnt As Long
         Dim h_lRecCnt As Long       'レコード位置の指定
         Dim h_lNumCnt As Long       'NUMBERタイプの値の指定 

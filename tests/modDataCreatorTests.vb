@@ -54,6 +54,7 @@ Public Class modDataCreatorTests
         Dim frm As frmDataCreator = OpnForm()
         Assert.Equal({"ERR"}, ClkStart(frm, ""))
         Assert.Equal({"ERR"}, ClkStart(frm, "abc"))
+        Assert.Equal({"ERR"}, ClkStart(frm, "99999999999"))
         frm.Close()
         Assert.Equal({m_sCpyFile}, IO.Directory.GetFiles(m_sTmpDir))
     End Sub
