@@ -124,9 +124,9 @@ Module modDataCreator
         Dim sMsg As String
         Dim h_lJkyPrg As Long = 0
 
-        bChkHed = IIf(frmDataCreator.chkHed.Checked = True, True, False)
-        bChkKai = IIf(frmDataCreator.chkKai.Checked = True, True, False)
-        bChkCre = IIf(frmDataCreator.chkCre.Checked = True, True, False)
+        bChkHed = frmDataCreator.chkHed.Checked
+        bChkKai = frmDataCreator.chkKai.Checked
+        bChkCre = frmDataCreator.chkCre.Checked
 
         ' The first checked option wins. If none is checked, h_lOtpDat stays 0.
         Select Case True
