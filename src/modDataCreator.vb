@@ -108,7 +108,6 @@ Module modDataCreator
         Dim bChkHed As Boolean
         Dim bChkKai As Boolean
         Dim bChkCre As Boolean
-        Dim bChkKomaWari As Boolean
 
         Dim h_lFileCnt As Long
         Dim h_lFldCnt As Long       '項目位置の指定 
@@ -120,7 +119,6 @@ Module modDataCreator
         Dim h_lFldMax As Integer    '項目数の指定
         Dim h_lOtpDat As Integer    'CSVタイプの指定  1:CSV  2:DAT  3:SQL
         Dim h_sTmpDat As String
-        Dim h_sTmpCrt As String
         Dim sMsg As String
         Dim h_lJkyPrg As Long = 0
 
@@ -194,7 +192,6 @@ Module modDataCreator
                         Print(2, h_sTmpDat & vbCrLf)
                     End If
                 End If
-                h_sTmpCrt = ""
                 h_lJkyPrg = 0
                 For h_lRecCnt = 1 To g_lRecMax
                     Application.DoEvents()
